@@ -3,7 +3,10 @@ Imports System.IO
 Public Class CumulusDll
 #Region "variables"
 
-    Public Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Integer)
+    ''' <summary>The wait of kernel32's Sleep, without a Windows DLL.</summary>
+    Public Shared Sub Sleep(ByVal dwMilliseconds As Integer)
+        Threading.Thread.Sleep(dwMilliseconds)
+    End Sub
     Public Shared DataRecord As DB.db._DATARECORD
     Public Shared lastTimestamp As String
     Public Shared NomFich As String

@@ -205,7 +205,7 @@ Partial Friend Class Formexe
     '==============================================================================================================
     ' Chargement du fichier débarquement des fichiers météo
     '
-    Public Sub XLit_DB()
+    Public Sub Lit_DB()
         ParamDB.Lit_DB()
     End Sub
     Private Sub Formexe_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -239,15 +239,16 @@ Partial Friend Class Formexe
         NotifyIcon2.Visible = True
         NotifyIcon2.Text = "Chargement Table Météo"
         NotifyIcon2.Icon = My.Resources.Cumulus
+        IconeT = NotifyIcon2
         LigneNr = 0
         SatusLed.Image = My.Resources.led_orange
+        NotifyIcon2.Visible = False
         ' With automatic start saved in the INI, loading begins at once and the form is minimized.
         ' The Resize handler turns that into hiding it in the tray.
         If I_auto Then
             Demarrer()
             Me.WindowState = FormWindowState.Minimized
         End If
-        NotifyIcon2.Visible = False
     End Sub
 #Region "Quit_prog"
 
@@ -272,12 +273,12 @@ Partial Friend Class Formexe
     Private Sub Formexe_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         ' Cancel is written back unchanged, so closing is never refused. The tray icon is removed
-        ' before the application exits.
+        ' before the application exits; a closing raised by that exit does not exit again.
         Dim Cancel As Boolean = eventArgs.Cancel
         Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         Shell_NotifyIcon(NIM_DELETE, IconeT)
         eventArgs.Cancel = Cancel
-        System.Windows.Forms.Application.Exit()
+        If UnloadMode <> CloseReason.ApplicationExitCall Then System.Windows.Forms.Application.Exit()
     End Sub
 #Region "Log"
     Public Sub Log(ByVal Ligne As String)
@@ -492,9 +493,7 @@ Partial Friend Class Formexe
     Private Sub AProposToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AProposToolStripMenuItem.Click
         Dim s As String
         s = "Application: " & My.Application.Info.AssemblyName.ToString & vbCrLf
-        ' My.Application.Deployment is available only for a ClickOnce installation; otherwise
-        ' reading CurrentVersion throws.
-        s &= "Version: " & My.Application.Deployment.CurrentVersion.ToString & vbCrLf
+        s &= "Version: " & My.Application.Info.Version.ToString & vbCrLf
         s &= "Path: " & System.Windows.Forms.Application.StartupPath.ToString & vbCrLf
         s &= "Company: " & System.Windows.Forms.Application.CompanyName & vbCrLf : s &= "Groupe de produits: " & "DATA2SQL" & vbCrLf
         s &= "Product: " & System.Windows.Forms.Application.ProductName & vbCrLf
@@ -526,7 +525,7 @@ Partial Friend Class Formexe
     End Sub
 
     Public Sub Affiche_Data()
-        With DataRecordxx
+        With DataRecord
             ABaro.Text = VN(.sealevelpressure).ToString
             AGust.Text = .hiWindSpeed.ToString
             AWind.Text = .windSpeed.ToString
@@ -563,11 +562,14 @@ Partial Friend Class Formexe
     End Sub
 
     Private Sub EffaceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EffaceToolStripMenuItem.Click
-        ' With AllDialogs the user is asked to confirm and the file goes to the Recycle Bin. If
-        ' the user cancels, DeleteFile throws OperationCanceledException.
-        My.Computer.FileSystem.DeleteFile(METEO_LOG,
+        ' With AllDialogs the user is asked to confirm and the file goes to the Recycle Bin. A
+        ' cancelled confirmation throws OperationCanceledException, and nothing is done.
+        Try
+            Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(METEO_LOG,
                     Microsoft.VisualBasic.FileIO.UIOption.AllDialogs,
                     Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+        Catch ex As OperationCanceledException
+        End Try
     End Sub
 
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick

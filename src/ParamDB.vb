@@ -5,8 +5,8 @@ Public Class ParamDB
     ''' bounds are 0 to 20.
     ''' </summary>
     Public ListDrvDSN(20) As String 'liste des drivers associés à odbc
-    Private Declare Function SQLDataSources Lib "ODBC32.DLL" (ByVal henv As Integer, ByVal fDirection As Int16, ByVal szDSN As String, ByVal cbDSNMax As Int16, ByRef pcbDSN As Int16, ByVal szDescription As String, ByVal cbDescriptionMax As Int16, ByRef pcbDescription As Int16) As Int16
-    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As Integer) As Short
+    Private Declare Function SQLDataSources Lib "ODBC32.DLL" (ByVal henv As IntPtr, ByVal fDirection As Int16, ByVal szDSN As String, ByVal cbDSNMax As Int16, ByRef pcbDSN As Int16, ByVal szDescription As String, ByVal cbDescriptionMax As Int16, ByRef pcbDescription As Int16) As Int16
+    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As IntPtr) As Short
     Const SQL_SUCCESS = 0
     Const SQL_FETCH_NEXT = 1
 
@@ -121,7 +121,7 @@ Public Class ParamDB
 
     ''' <summary>
     ''' The line order must match Lit_DB: version, host, port, driver, user, password, database,
-    ''' table, access type, DSN, then the three coefficients. Lit_DB reads only the first ten lines.
+    ''' table, access type, DSN, then the three coefficients.
     ''' </summary>
     Private Sub Ecrit_DB()
         Dim tmp As Single
@@ -170,6 +170,9 @@ Public Class ParamDB
             DB.db.I_table = LineInput(1)
             DB.db.I_type_acces = LineInput(1)
             DB.db.I_DSN = LineInput(1)
+            I_CoeffPluie = LineInput(1)
+            I_CoeffVit = LineInput(1)
+            I_CoeffGir = LineInput(1)
         Catch ex As Exception
 
         End Try
@@ -284,7 +287,7 @@ Public Class ParamDB
 
     Public Sub DSN()
         Dim tmp As Integer
-        Dim hEnv As Integer
+        Dim hEnv As IntPtr
         Dim sRet As Int16
         Dim sDSN As String
         Dim sDesc As String
@@ -307,8 +310,8 @@ Public Class ParamDB
                     sDesc = sDesc.Substring(0, iDescLen)
                     If sDSN <> Space(iDSNLen) Then
                         tmp = tmp + 1
-                        ListDSN.Items.Add(sDSN)
                         sDSN = sDSN.Substring(0, iDSNLen)
+                        ListDSN.Items.Add(sDSN)
                         ListDrvDSN(tmp) = sDesc
                     End If
 

@@ -27,9 +27,17 @@ Module getTimeZoneTest
     End Structure
 
     ''' <summary>
-    ''' Returns 0xFFFFFFFF on failure, otherwise which time period is in effect.
+    ''' Returns 0xFFFFFFFF on failure, otherwise which time period is in effect. Fills the local
+    ''' zone's bias and names as kernel32's function does, without a Windows DLL.
     ''' </summary>
-    Public Declare Auto Function GetTimeZoneInformation Lib "kernel32.dll" (
+    Public Function GetTimeZoneInformation(
         ByRef lpTimeZoneInformation As TIME_ZONE_INFORMATION) As UInt32
+        Dim zone As TimeZoneInfo = TimeZoneInfo.Local
+        lpTimeZoneInformation.Bias = -zone.BaseUtcOffset.TotalMinutes
+        lpTimeZoneInformation.StandardName = zone.StandardName
+        lpTimeZoneInformation.DaylightName = zone.DaylightName
+        If Not zone.SupportsDaylightSavingTime Then Return 0
+        Return If(zone.IsDaylightSavingTime(Now), 2UI, 1UI)
+    End Function
 
 End Module

@@ -1,5 +1,6 @@
 Public Class pluvio
     Private Sub OK_Click(sender As Object, e As EventArgs) Handles OK.Click
+        ' Dot becomes comma for culture-based CSng; invalid text throws before saving.
         I_CoeffPluie = CSng(Coeff_pluvio.Text.Replace(".", ","))
         ' Set before sauve_ini so the saved settings hold the new factor.
         formexe.sauve_ini()

@@ -1,8 +1,8 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Class Pluvio
+Partial Class Anemo
     Inherits System.Windows.Forms.Form
 
-    'Form remplace la méthode Dispose pour nettoyer la liste des composants.
+    'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
@@ -14,16 +14,17 @@ Partial Class Pluvio
         End Try
     End Sub
 
-    'Requise par le Concepteur Windows Form
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
-    'REMARQUE : la procédure suivante est requise par le Concepteur Windows Form
-    'Elle peut être modifiée à l'aide du Concepteur Windows Form.  
-    'Ne la modifiez pas à l'aide de l'éditeur de code.
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.OK = New System.Windows.Forms.Button()
         Me.annule = New System.Windows.Forms.Button()
-        Me.Coeff_pluvio = New System.Windows.Forms.TextBox()
+        Me.Coeff_anemo = New System.Windows.Forms.TextBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.SuspendLayout()
         '
@@ -45,15 +46,15 @@ Partial Class Pluvio
         Me.annule.Text = "Annule"
         Me.annule.UseVisualStyleBackColor = True
         '
-        'Coeff_pluvio
+        'Coeff_anemo
         '
-        Me.Coeff_pluvio.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Coeff_pluvio.Location = New System.Drawing.Point(170, 12)
-        Me.Coeff_pluvio.Name = "Coeff_pluvio"
-        Me.Coeff_pluvio.Size = New System.Drawing.Size(89, 21)
-        Me.Coeff_pluvio.TabIndex = 2
-        Me.Coeff_pluvio.Text = "1"
-        Me.Coeff_pluvio.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.Coeff_anemo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Coeff_anemo.Location = New System.Drawing.Point(170, 12)
+        Me.Coeff_anemo.Name = "Coeff_anemo"
+        Me.Coeff_anemo.Size = New System.Drawing.Size(89, 21)
+        Me.Coeff_anemo.TabIndex = 2
+        Me.Coeff_anemo.Text = "1"
+        Me.Coeff_anemo.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label1
         '
@@ -65,20 +66,24 @@ Partial Class Pluvio
         Me.Label1.TabIndex = 3
         Me.Label1.Text = "Coefficient à appliquer"
         '
-        'Pluvio
+        'Anemo
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(284, 87)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.Coeff_pluvio)
+        Me.Controls.Add(Me.Coeff_anemo)
         Me.Controls.Add(Me.annule)
         Me.Controls.Add(Me.OK)
-        Me.Name = "pluvio"
-        Me.Text = "Cefficient pluvio"
+        Me.Name = "Anemo"
+        Me.Text = "Coefficient anémo"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
 
+    Friend WithEvents OK As Button
+    Friend WithEvents annule As Button
+    Friend WithEvents Coeff_anemo As TextBox
+    Friend WithEvents Label1 As Label
 End Class
