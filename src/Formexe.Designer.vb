@@ -217,7 +217,6 @@ Partial Class Formexe
         Me.Cooling.Name = "Cooling"
         Me.Cooling.Size = New System.Drawing.Size(52, 20)
         Me.Cooling.TabIndex = 38
-        Me.Cooling.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.Cooling.Value = New Decimal(New Integer() {25, 0, 0, 0})
         '
         'Heating
@@ -228,7 +227,6 @@ Partial Class Formexe
         Me.Heating.Name = "Heating"
         Me.Heating.Size = New System.Drawing.Size(52, 20)
         Me.Heating.TabIndex = 36
-        Me.Heating.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.Heating.Value = New Decimal(New Integer() {18, 0, 0, 0})
         '
         'Label13

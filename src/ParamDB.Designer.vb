@@ -417,7 +417,6 @@ Partial Class ParamDB
         Me.CoeffGir.Name = "CoeffGir"
         Me.CoeffGir.Size = New System.Drawing.Size(49, 20)
         Me.CoeffGir.TabIndex = 5
-        Me.CoeffGir.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'CoeffAnémo
         '
