@@ -80,7 +80,9 @@ Public Class CumulusDll
     End Function
     Private Shared Sub finLed(sender As Object, e As EventArgs)
 
-        formexe.SatusLed.Image = My.Resources.led_rouge
+        ' A timer's thread: the program's own window is set on its own thread.
+        Dim fenetre As Formexe = Application.OpenForms.OfType(Of Formexe)().First()
+        fenetre.BeginInvoke(Sub() fenetre.SatusLed.Image = My.Resources.led_rouge)
         LedWait.Stop()
 
         Application.DoEvents()

@@ -115,12 +115,18 @@ Public Class JobsTests
     <Fact>
     Public Sub Loading_waits_for_an_unreachable_database_then_goes_on()
         EcritLog(Ligne1, Ligne2)
+        Fenetre.Sauve_ini()
+        Fenetre.Show()
+        Fenetre.Heating.Value = 20
+        Fenetre.Cooling.Value = 16
         DB.db.running = True
         DB.db.I_port = "1"
         Using retour As New Threading.Timer(Sub(etat) DB.db.I_port = "3306", Nothing, 1000, Threading.Timeout.Infinite)
             Tick()
         End Using
         Assert.Equal(2L, Sql("SELECT COUNT(*) FROM cumulus_test"))
+        Assert.Equal(0.10278, Champ("heatingDegreeDays", 0), 4)
+        Assert.Equal(0.006944, Champ("coolingDegreeDays", 1), 4)
         Assert.Contains("Can't connect", File.ReadAllText(METEO_LOG))
         Fenetre.EffaceToolStripMenuItem.PerformClick()
         Assert.False(File.Exists(METEO_LOG))
