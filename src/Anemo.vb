@@ -1,7 +1,11 @@
 Public Class Anemo
     Private Sub OK_Click(sender As Object, e As EventArgs) Handles OK.Click
-        ' Dot becomes comma for culture-based CSng; invalid text throws before saving.
-        I_CoeffVit = CSng(Coeff_anemo.Text.Replace(".", ","))
+        ' Dot becomes the culture's decimal separator for CSng; invalid text is refused before saving.
+        Try
+            I_CoeffVit = CSng(Coeff_anemo.Text.Replace(".", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
+        Catch ex As InvalidCastException
+            MsgBox("Coefficient non valide", MsgBoxStyle.Critical, "Erreur") : Exit Sub
+        End Try
         Formexe.Sauve_ini()
         Me.Close()
     End Sub

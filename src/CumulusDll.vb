@@ -104,10 +104,11 @@ Public Class CumulusDll
         f = False
     End Sub
     ''' <summary>
-    ''' The log is always read from METEO_COPY; the copy is retried with no limit until it succeeds.
+    ''' The log is always read from METEO_COPY; the copy is tried up to five times, 1 s apart.
     ''' </summary>
     Private Shared Sub copy_Fichier()
         Dim fin As Boolean = True
+        Dim essais As Integer = 0
 
         While fin
 
@@ -121,6 +122,9 @@ Public Class CumulusDll
             Catch ex As Exception
                 Dim aa As String
                 aa = "ff"
+                essais += 1
+                If essais = 5 Then fin = False
+                Sleep(1000)
             End Try
             Application.DoEvents()
         End While
@@ -197,6 +201,8 @@ Public Class CumulusDll
         'lit la dernière ligne
         sr.Close()
         Dim delim As String = ""
+        ' An empty log, or a last line that is blank or has no date, is read again at the next tick.
+        Try
         f_nbr = UBound(Lignes)
         derniere_ligne = Lignes(f_nbr - 1)
         ' Delimiter guess from the last line: both '.' and ',' means comma fields with dot
@@ -222,6 +228,10 @@ Public Class CumulusDll
         meteo = "20" & datas(0).Substring(6, 2) & "-" & datas(0).Substring(3, 2) & "-" & datas(0).Substring(0, 2) & " " & datas(1) & ":00"
 
         convrecdate = Convert.ToDateTime(meteo) ' note, this could throw!
+        Catch ex As Exception
+            formexe.Timer2.Start()
+            Exit Sub
+        End Try
 
         Dim recorddate As Date
         recorddate = convrecdate.ToUniversalTime
@@ -418,6 +428,7 @@ Public Class CumulusDll
                             formexe.MajLed("led_rouge")
                             Attente_DB()
                             formexe.MajLed("led_vert")
+                            DB.db.scharge_DB()
                         End If
                         DB.db.Traite_MinMax()
                         formexe.Affiche_Data()
@@ -441,8 +452,8 @@ Public Class CumulusDll
 
                 formexe.MaJ_textB()
 
-            Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
-                MsgBox("Line " & ex.Message & "is not valid and will be skipped.")
+            Catch ex As Exception
+                MsgBox("Line " & i + 1 & " is not valid and will be skipped.")
             End Try
             LigneNr = i
         Next
@@ -534,7 +545,7 @@ Public Class CumulusDll
             Try
 
                 FF = New FileInfo(NomFich)
-
+                If Not FF.Exists Then Throw New FileNotFoundException(NomFich)
                 D_F = FF.LastWriteTime
 
                 Return True

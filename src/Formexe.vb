@@ -126,7 +126,7 @@ Partial Friend Class Formexe
         End If
         Db.Altitude = Altitude.Text
         TriggerHeat = Heating.Text
-        TriggerHeat = Cooling.Text
+        TriggerCool = Cooling.Text
         Sauve_ini()
         CumulusDll.NomFich = I_fichier
         PluieTot = True
@@ -253,6 +253,10 @@ Partial Friend Class Formexe
 #Region "Quit_prog"
 
     Private Sub Quitte_prog()
+        ' Sauve_ini calls Quitte_prog when the INI can't be written: that second call returns at once.
+        Static sortie As Boolean
+        If sortie Then Exit Sub
+        sortie = True
         Try
             I_Out = True
             Shell_NotifyIcon(NIM_DELETE, IconeT)
@@ -287,6 +291,7 @@ Partial Friend Class Formexe
             ' the time, then the message.
             FileOpen(2, METEO_LOG, OpenMode.Append)
         Catch fout As Exception
+            Exit Sub
         End Try
         PrintLine(2, Now.ToString)
         PrintLine(2, Ligne)
@@ -383,7 +388,7 @@ Partial Friend Class Formexe
                    MsgBoxStyle.Critical, "Erreur")
             Exit Sub
         End If
-        If Heating.Value = 0 Then
+        If Cooling.Value = 0 Then
             reponse = MsgBox("'Refroidir si' non validé",
                    MsgBoxStyle.Critical, "Erreur")
             Exit Sub
@@ -611,6 +616,8 @@ Partial Friend Class Formexe
     End Sub
     Private Function TrieFichiers() As String
         Dim path As String = Db.I_RepIni
+        ' No folder chosen yet, or one that is gone, keeps the file already chosen.
+        If Not Directory.Exists(path) Then Return I_fichier
         ' Only names ending in log.txt directly in Db.I_RepIni are listed; subfolders are not
         ' searched.
         Dim fileArray As String() = System.IO.Directory.GetFiles(path, "*log.txt")
@@ -624,8 +631,8 @@ Partial Friend Class Formexe
         Next
         ' Sort using our custom IComparer implementation
         fileList.Sort(crDateComparer)
-        ' A folder with no file ending in log.txt leaves the list empty, and this index then
-        ' throws.
+        ' A folder with no file ending in log.txt keeps the file already chosen.
+        If fileList.Count = 0 Then Return I_fichier
         tmp = System.IO.File.GetLastWriteTime(fileList(0).ToString)
         ' A different newest file means a new log, so LigneNr goes back to 0 and reading restarts
         ' at its first line.

@@ -141,7 +141,7 @@ Public Class ParamDB
             PrintLine(1, I_CoeffVit)
             PrintLine(1, I_CoeffGir)
         Catch ex As Exception
-
+            MsgBox("Enregistrement DB" & vbCr & ex.Message, MsgBoxStyle.Critical, "Erreur")
         End Try
         tmp = I_CoeffGir
         FileClose(1)
@@ -197,7 +197,7 @@ Public Class ParamDB
 
     Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton2.CheckedChanged
         DB.db.I_type_acces = RadioButton2.Checked
-
+        If RadioButton2.Checked And ListDSN.Items.Count = 0 Then DSN()
         masque(RadioButton2.Checked)
 
     End Sub
@@ -308,7 +308,7 @@ Public Class ParamDB
                     sRet = SQLDataSources(hEnv, SQL_FETCH_NEXT, sDSN, 1024, iDSNLen, sDesc, 1024, iDescLen)
                     ' Only the first iDescLen characters are kept, dropping the unused padding.
                     sDesc = sDesc.Substring(0, iDescLen)
-                    If sDSN <> Space(iDSNLen) Then
+                    If sRet = SQL_SUCCESS AndAlso sDSN <> Space(iDSNLen) Then
                         tmp = tmp + 1
                         sDSN = sDSN.Substring(0, iDSNLen)
                         ListDSN.Items.Add(sDSN)
@@ -356,11 +356,11 @@ Public Class ParamDB
     End Sub
 
     Private Sub CoeffPluvio_TextChanged(sender As Object, e As EventArgs) Handles CoeffPluvio.TextChanged
-        I_CoeffPluie = CoeffPluvio.Text
+        If IsNumeric(CoeffPluvio.Text) Then I_CoeffPluie = CoeffPluvio.Text
     End Sub
 
     Private Sub CoeffAnémo_TextChanged(sender As Object, e As EventArgs) Handles CoeffAnémo.TextChanged
-        I_CoeffVit = CoeffAnémo.Text
+        If IsNumeric(CoeffAnémo.Text) Then I_CoeffVit = CoeffAnémo.Text
     End Sub
 
     Private Sub CoeffGir_ValueChanged(sender As Object, e As EventArgs) Handles CoeffGir.ValueChanged

@@ -29,6 +29,7 @@ Public Class JobsTests
         DB.db.Old_datarecord = Nothing
         I_CoeffPluie = 1 : I_CoeffVit = 1 : I_CoeffGir = 0 : I_auto = 0
         Sql("CREATE TABLE IF NOT EXISTS cumulus_test LIKE cumulus")
+        Sql("DROP TRIGGER IF EXISTS refus")
         Sql("DELETE FROM cumulus_test")
         Fenetre = Cumulus2SQL.My.MyProject.Forms.Formexe
         Fenetre.LastDBTstamp.Text = ""
@@ -38,7 +39,8 @@ Public Class JobsTests
     End Sub
 
     Private Shared Function Sql(requete As String) As Object
-        Using cn As New OdbcConnection("Driver={MariaDB Unicode};Server=localhost;Port=3306;Database=meteo;Uid=cumulus;Pwd=cumulus;")
+        ' Option 67108864 (multiple statements) lets a trigger's body through the driver.
+        Using cn As New OdbcConnection("Driver={MariaDB Unicode};Server=localhost;Port=3306;Database=meteo;Uid=cumulus;Pwd=cumulus;Option=67108864;")
             cn.Open()
             Return New OdbcCommand(requete, cn).ExecuteScalar()
         End Using
@@ -120,6 +122,9 @@ Public Class JobsTests
         Fenetre.Heating.Value = 20
         Fenetre.Cooling.Value = 16
         DB.db.running = True
+        Sql("CREATE OR REPLACE TABLE refus (n INT) ENGINE=MyISAM")
+        Sql("INSERT INTO refus VALUES (1)")
+        Sql("CREATE TRIGGER refus BEFORE INSERT ON cumulus_test FOR EACH ROW BEGIN IF (SELECT COUNT(*) FROM refus) > 0 THEN DELETE FROM refus; SIGNAL SQLSTATE '45000'; END IF; END")
         DB.db.I_port = "1"
         Using retour As New Threading.Timer(Sub(etat) DB.db.I_port = "3306", Nothing, 1000, Threading.Timeout.Infinite)
             Tick()
@@ -158,6 +163,7 @@ Public Class JobsTests
         dialogue.Show()
         dialogue.host.Text = "localhost"
         dialogue.driver.SelectedItem = "MariaDB Unicode"
+        dialogue.CoeffPluvio.Text = ""
         dialogue.CoeffPluvio.Text = "1,5"
         dialogue.CoeffAnémo.Text = "2"
         dialogue.CoeffGir.Value = 3
@@ -176,16 +182,43 @@ Public Class JobsTests
     <Fact>
     Public Sub A_listed_DSN_is_chosen_and_connects()
         Dim dialogue As New ParamDB
-        dialogue.DSN()
-        Assert.Contains("Cumulus2SQL", dialogue.ListDSN.Items.Cast(Of String))
         dialogue.RadioButton2.Checked = True
+        Assert.Contains("Cumulus2SQL", dialogue.ListDSN.Items.Cast(Of String))
         dialogue.ListDSN.SelectedItem = "Cumulus2SQL"
         Assert.Equal("MariaDB Unicode", DB.db.I_drv)
         Assert.True(dialogue.Test_Connection())
     End Sub
 
     <Fact>
-    Public Sub Date_fichier_gives_up_after_its_retries_on_a_bad_name()
+    Public Sub A_missing_log_is_not_taken_for_a_file_and_its_copy_is_given_up()
         Assert.False(CumulusDll.Date_fichier(""))
+        CumulusDll.NomFich = Path.Combine(Dossier, "absent.txt")
+        Assert.False(CumulusDll.Date_fichier(CumulusDll.NomFich))
+        Dim copie = Threading.Tasks.Task.Run(Sub() GetType(CumulusDll).GetMethod("copy_Fichier", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing))
+        Assert.True(copie.Wait(30000))
+    End Sub
+
+    <Fact>
+    Public Sub Demarrer_keeps_the_chosen_log_when_the_folder_has_none_and_waits_past_a_blank_last_line()
+        EcritLog(Ligne1, "")
+        I_fichier = Path.Combine(Dossier, "dec26log.txt")
+        DB.db.I_RepIni = Directory.CreateDirectory(Path.Combine(Dossier, "vide")).FullName
+        Demarrer()
+        Assert.Equal(I_fichier, Fenetre.NomFich.Text)
+        Assert.True(Fenetre.Timer2.Enabled)
+        Fenetre.ArrêterToolStripMenuItem.PerformClick()
+        DB.db.I_RepIni = ""
+        Demarrer()
+        Assert.Equal(I_fichier, Fenetre.NomFich.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Anemometer_coefficient_typed_with_a_dot_is_read_under_a_dot_culture()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Dim anemometre As New Anemo
+        anemometre.Show()
+        anemometre.Coeff_anemo.Text = "1.5"
+        anemometre.OK.PerformClick()
+        Assert.Equal(1.5F, I_CoeffVit)
     End Sub
 End Class
