@@ -525,7 +525,7 @@ Public Class CumulusDll
         History_exists = False
         D_F = Nothing ' réinitialiser la date antérieure
         Dim reponse As MsgBoxResult
-        If Not Date_fichier(NomFich) Then 'R2.65.011
+        If Not Date_fichier(NomFich) Then
             DB.db.running = False
             reponse = MsgBox("Fichier " + NomFich + "inaccessible !" + vbCr + "Terminer ?", MsgBoxStyle.YesNo, "Terminer ?")
             ' Returns False whatever the user answers.
