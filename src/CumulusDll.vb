@@ -32,9 +32,7 @@ Public Class CumulusDll
     ''' </summary>
     Public Shared Function Ts2DatTZ(ByRef _UnixTimeStamp As ULong) As String
         Dim RTD As New DateTime(1970, 1, 1, 0, 0, 0, 0)
-        Dim RT As DateTime
-        RT = RTD
-        Return Format(RT.AddSeconds(_UnixTimeStamp).ToLocalTime, "yyyyMMddHHmm")
+        Return Format(RTD.AddSeconds(_UnixTimeStamp).ToLocalTime, "yyyyMMddHHmm")
 
     End Function
     ''' <summary>
@@ -120,8 +118,6 @@ Public Class CumulusDll
 
                 fin = False
             Catch ex As Exception
-                Dim aa As String
-                aa = "ff"
                 essais += 1
                 If essais = 5 Then fin = False
                 Sleep(1000)
@@ -143,7 +139,6 @@ Public Class CumulusDll
         Dim Lignes As String()
         Dim i As Integer
         Dim derniere_ligne As String
-        Dim oTextFieldParser As Object = Nothing
         Dim convrecdate As DateTime
         Dim datas As String()
         Dim I_Diff As Long
@@ -165,7 +160,6 @@ Public Class CumulusDll
         End If
         If Not DB.db.running Then Return
         FDate = File.GetLastWriteTime(NomFich)
-        oTextFieldParser = Nothing
         If DB.db.I_drv = Nothing Then
             Exit Sub
         End If
@@ -463,8 +457,7 @@ Public Class CumulusDll
     Private Shared Function DatUTC2TS(recdate As String) As Long
         Dim Heure As DateTime
         Heure = New DateTime(recdate.Substring(0, 4), recdate.Substring(4, 2), recdate.Substring(6, 2), recdate.Substring(8, 2), recdate.Substring(10, 2), 0)
-        Dim DatTS2 As DateTime = Heure
-        Dim DatTS As DateTime = DatTS2.ToUniversalTime
+        Dim DatTS As DateTime = Heure.ToUniversalTime
         Dim K_TZ As System.TimeZone
         K_TZ = TimeZone.CurrentTimeZone
         Dim I_Offset As TimeSpan = K_TZ.GetUtcOffset(DatTS)

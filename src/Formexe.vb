@@ -33,7 +33,7 @@ Partial Friend Class Formexe
 
 #Region "Chargement du fichier initial"
     Private Sub Lit_Ini()
-        Dim I_ver, s As String
+        Dim I_ver As String
         ParamDB.Lit_DB()
         Try
             FileOpen(1, METEO_INI, OpenMode.Input)
@@ -213,8 +213,6 @@ Partial Friend Class Formexe
         I_Out = False
         Dim tz As TIME_ZONE_INFORMATION = New TIME_ZONE_INFORMATION
         GetTimeZoneInformation(tz)
-        Dim d As Short
-        d = -tz.Bias / 60.0
         ChargeTSSaving()
         drv = ""
         Station = "Cumulus"
@@ -224,8 +222,6 @@ Partial Friend Class Formexe
         Ini_Off = True          ' Ini_off=true neutralise le traitement des déplacements latéraux
         Lit_Ini()
         ParamDB.Lit_DB()
-        Dim p As Boolean
-        p = Not Ini_Off
         contextMenu1 = New ContextMenu
         MenuItem1 = New MenuItem
         MenuItem2 = New MenuItem
@@ -263,7 +259,6 @@ Partial Friend Class Formexe
             Db.DéConnexion_DB()
             Sauve_ini()
         Catch ex As Exception
-            Dim s As String = "ff"
         End Try
         ' End stops the process at once after Application.Exit, so nothing after this call runs.
         ' Errors raised while saving are swallowed so that shutdown still happens.
@@ -276,12 +271,10 @@ Partial Friend Class Formexe
 
     Private Sub Formexe_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
-        ' Cancel is written back unchanged, so closing is never refused. The tray icon is removed
-        ' before the application exits; a closing raised by that exit does not exit again.
-        Dim Cancel As Boolean = eventArgs.Cancel
+        ' Closing is never refused. The tray icon is removed before the application exits; a
+        ' closing raised by that exit does not exit again.
         Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         Shell_NotifyIcon(NIM_DELETE, IconeT)
-        eventArgs.Cancel = Cancel
         If UnloadMode <> CloseReason.ApplicationExitCall Then System.Windows.Forms.Application.Exit()
     End Sub
 #Region "Log"
@@ -497,9 +490,9 @@ Partial Friend Class Formexe
 
     Private Sub AProposToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AProposToolStripMenuItem.Click
         Dim s As String
-        s = "Application: " & My.Application.Info.AssemblyName.ToString & vbCrLf
+        s = "Application: " & My.Application.Info.AssemblyName & vbCrLf
         s &= "Version: " & My.Application.Info.Version.ToString & vbCrLf
-        s &= "Path: " & System.Windows.Forms.Application.StartupPath.ToString & vbCrLf
+        s &= "Path: " & System.Windows.Forms.Application.StartupPath & vbCrLf
         s &= "Company: " & System.Windows.Forms.Application.CompanyName & vbCrLf : s &= "Groupe de produits: " & "DATA2SQL" & vbCrLf
         s &= "Product: " & System.Windows.Forms.Application.ProductName & vbCrLf
         MessageBox.Show(s)
@@ -623,7 +616,6 @@ Partial Friend Class Formexe
         Dim fileArray As String() = System.IO.Directory.GetFiles(path, "*log.txt")
         Dim fileList As ArrayList = New ArrayList
         Dim crDateComparer As CreateTimeComparer
-        Dim tmp As Date
         crDateComparer = New CreateTimeComparer
         ' Get all files in the directory and add to array
         For Each fileName As String In fileArray
@@ -633,7 +625,6 @@ Partial Friend Class Formexe
         fileList.Sort(crDateComparer)
         ' A folder with no file ending in log.txt keeps the file already chosen.
         If fileList.Count = 0 Then Return I_fichier
-        tmp = System.IO.File.GetLastWriteTime(fileList(0).ToString)
         ' A different newest file means a new log, so LigneNr goes back to 0 and reading restarts
         ' at its first line.
         If fileList(0).ToString <> I_fichier Then LigneNr = 0

@@ -17,9 +17,6 @@ Public Class ParamDB
     ''' </summary>
     Private Function valide_entree() As Boolean
         Dim repons As MsgBoxResult
-        Dim res As Boolean
-
-        res = False
 
         If RadioButton2.Checked Then
 
@@ -100,8 +97,7 @@ Public Class ParamDB
         Catch ex As Exception
 
         End Try
-        res = True
-        Return res
+        Return True
     End Function
 
     ''' <summary>
@@ -124,7 +120,6 @@ Public Class ParamDB
     ''' table, access type, DSN, then the three coefficients.
     ''' </summary>
     Private Sub Ecrit_DB()
-        Dim tmp As Single
         Try
             FileOpen(1, METEO_DB, OpenMode.Output)
             PrintLine(1, I_VERSION)
@@ -143,7 +138,6 @@ Public Class ParamDB
         Catch ex As Exception
             MsgBox("Enregistrement DB" & vbCr & ex.Message, MsgBoxStyle.Critical, "Erreur")
         End Try
-        tmp = I_CoeffGir
         FileClose(1)
 
     End Sub
