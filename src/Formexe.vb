@@ -75,8 +75,7 @@ Partial Friend Class Formexe
         WL.Checked = I_WL
         running = isRunning(False)
         AutomatiqueToolStripMenuItem.CheckState = I_auto
-        ' I_auto holds a CheckState value, so 1 means Checked.
-        If I_auto = 1 Then Ini_Off = False
+        If I_auto = CheckState.Checked Then Ini_Off = False
         CumulusDll.NomFich = I_fichier
         NomFich.Text = I_fichier
         Date_fichier(I_fichier)
