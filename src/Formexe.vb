@@ -1,6 +1,4 @@
 Imports System.IO
-Imports System.Timers.Timer
-Imports System.ComponentModel
 Imports System.Globalization
 Imports DB
 Partial Friend Class Formexe
