@@ -24,7 +24,7 @@ Public Class CumulusDll
     Public Shared LigneNr As Integer
     Public Shared DBwait As System.Timers.Timer
     Public Shared LedWait As System.Timers.Timer
-    Shared f, connectErr As Boolean
+    Shared enAttente, connexionOK As Boolean
 
 #End Region
     ''' <summary>
@@ -37,10 +37,10 @@ Public Class CumulusDll
     End Function
     ''' <summary>
     ''' Checks the connection every 5 s, up to 300 times (about 25 minutes), then asks the user; No
-    ''' ends the process. It returns only after finTime sets connectErr.
+    ''' ends the process. It returns only after finTime sets connexionOK.
     ''' </summary>
     Public Shared Function Attente_DB() As Boolean
-        Dim fin As Boolean = True
+        Dim continuer As Boolean = True
         DBwait = New System.Timers.Timer
         AddHandler DBwait.Elapsed, AddressOf finTime
         LedWait = New System.Timers.Timer
@@ -49,29 +49,29 @@ Public Class CumulusDll
         LedWait.Interval = 2000
         DBwait.AutoReset = False
         DBwait.Interval = 5000
-        While fin
+        While continuer
 
             DBwait.Enabled = True
             LedWait.Enabled = True
             Dim reponse As MsgBoxResult
             For i As Integer = 1 To 300
-                f = True
+                enAttente = True
                 DBwait.Start()
                 LedWait.Start()
-                ' Pumps window messages until finTime clears f, so the form stays responsive
-                ' during each 5 s wait.
-                While f
+                ' Pumps window messages until finTime clears enAttente, so the form stays
+                ' responsive during each 5 s wait.
+                While enAttente
 
                     Application.DoEvents()
                 End While
 
 
-                If connectErr Then Return True
+                If connexionOK Then Return True
             Next
             DBwait.Enabled = False
             LedWait.Enabled = False
             reponse = MsgBox("Accès à la base de données KO. Attendre ?" + vbCr, MsgBoxStyle.YesNo, "Attente accès DB")
-            If reponse = MsgBoxResult.Yes Then fin = True Else System.Diagnostics.Process.GetCurrentProcess().Kill()
+            If reponse = MsgBoxResult.Yes Then continuer = True Else System.Diagnostics.Process.GetCurrentProcess().Kill()
         End While
         Return True
 
@@ -86,29 +86,29 @@ Public Class CumulusDll
         Application.DoEvents()
     End Sub
     ''' <summary>
-    ''' connectErr becomes True when TraitConnect returns True, which ends Attente_DB; while running
-    ''' is False it keeps its value.
+    ''' connexionOK becomes True when TraitConnect returns True, which ends Attente_DB; while
+    ''' running is False it keeps its value.
     ''' </summary>
     Private Shared Sub finTime(sender As Object, e As EventArgs)
 
         DBwait.Stop()
         If DB.db.running Then
             If DB.db.TraitConnect Then
-                connectErr = True
+                connexionOK = True
             Else
-                connectErr = False
+                connexionOK = False
             End If
         End If
-        f = False
+        enAttente = False
     End Sub
     ''' <summary>
     ''' The log is always read from METEO_COPY; the copy is tried up to five times, 1 s apart.
     ''' </summary>
     Private Shared Sub copy_Fichier()
-        Dim fin As Boolean = True
+        Dim continuer As Boolean = True
         Dim essais As Integer = 0
 
-        While fin
+        While continuer
 
             Try
                 If My.Computer.FileSystem.FileExists(METEO_COPY) Then
@@ -116,10 +116,10 @@ Public Class CumulusDll
                 End If
                 My.Computer.FileSystem.CopyFile(NomFich, METEO_COPY, True)
 
-                fin = False
+                continuer = False
             Catch ex As Exception
                 essais += 1
-                If essais = 5 Then fin = False
+                If essais = 5 Then continuer = False
                 Sleep(1000)
             End Try
             Application.DoEvents()
