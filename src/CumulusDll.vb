@@ -80,7 +80,7 @@ Public Class CumulusDll
 
         ' A timer's thread: the program's own window is set on its own thread.
         Dim fenetre As Formexe = Application.OpenForms.OfType(Of Formexe)().First()
-        fenetre.BeginInvoke(Sub() fenetre.SatusLed.Image = My.Resources.led_rouge)
+        fenetre.BeginInvoke(Sub() fenetre.StatusLed.Image = My.Resources.led_rouge)
         LedWait.Stop()
 
         Application.DoEvents()

@@ -27,7 +27,7 @@ Partial Class Formexe
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.DataBaseLoading = New System.Windows.Forms.GroupBox()
-        Me.SatusLed = New System.Windows.Forms.PictureBox()
+        Me.StatusLed = New System.Windows.Forms.PictureBox()
         Me.Setup = New System.Windows.Forms.GroupBox()
         Me.GroupBox6 = New System.Windows.Forms.GroupBox()
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
@@ -99,7 +99,7 @@ Partial Class Formexe
         Me.ATemp = New System.Windows.Forms.TextBox()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.DataBaseLoading.SuspendLayout()
-        CType(Me.SatusLed, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.StatusLed, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Setup.SuspendLayout()
         Me.GroupBox6.SuspendLayout()
         Me.GroupBox3.SuspendLayout()
@@ -131,7 +131,7 @@ Partial Class Formexe
         'DataBaseLoading
         '
         Me.DataBaseLoading.BackColor = System.Drawing.Color.Bisque
-        Me.DataBaseLoading.Controls.Add(Me.SatusLed)
+        Me.DataBaseLoading.Controls.Add(Me.StatusLed)
         Me.DataBaseLoading.Controls.Add(Me.Setup)
         Me.DataBaseLoading.Controls.Add(Me.GroupVWS)
         Me.DataBaseLoading.Controls.Add(Me.Label12)
@@ -146,14 +146,14 @@ Partial Class Formexe
         Me.DataBaseLoading.TabStop = False
         Me.DataBaseLoading.Text = "Chargement de la base de données"
         '
-        'SatusLed
+        'StatusLed
         '
-        Me.SatusLed.Image = My.Resources.led_noire
-        Me.SatusLed.Location = New System.Drawing.Point(316, 266)
-        Me.SatusLed.Name = "SatusLed"
-        Me.SatusLed.Size = New System.Drawing.Size(26, 32)
-        Me.SatusLed.TabIndex = 41
-        Me.SatusLed.TabStop = False
+        Me.StatusLed.Image = My.Resources.led_noire
+        Me.StatusLed.Location = New System.Drawing.Point(316, 266)
+        Me.StatusLed.Name = "StatusLed"
+        Me.StatusLed.Size = New System.Drawing.Size(26, 32)
+        Me.StatusLed.TabIndex = 41
+        Me.StatusLed.TabStop = False
         '
         'Setup
         '
@@ -814,7 +814,7 @@ Partial Class Formexe
         Me.Text = "Cumulus2SQL"
         Me.DataBaseLoading.ResumeLayout(False)
         Me.DataBaseLoading.PerformLayout()
-        CType(Me.SatusLed, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.StatusLed, System.ComponentModel.ISupportInitialize).EndInit()
         Me.Setup.ResumeLayout(False)
         Me.Setup.PerformLayout()
         Me.GroupBox6.ResumeLayout(False)
@@ -907,7 +907,7 @@ Partial Class Formexe
     Friend WithEvents LogsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents VisualiseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EffaceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SatusLed As System.Windows.Forms.PictureBox
+    Friend WithEvents StatusLed As System.Windows.Forms.PictureBox
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
 
 End Class

@@ -234,7 +234,7 @@ Partial Friend Class Formexe
         NotifyIcon2.Icon = My.Resources.Cumulus
         IconeT = NotifyIcon2
         LigneNr = 0
-        SatusLed.Image = My.Resources.led_orange
+        StatusLed.Image = My.Resources.led_orange
         NotifyIcon2.Visible = False
         ' With automatic start saved in the INI, loading begins at once and the form is minimized.
         ' The Resize handler turns that into hiding it in the tray.
@@ -394,7 +394,7 @@ Partial Friend Class Formexe
         Pluie_Tot = GetPluietot() - I_PluieInit
         PluieTot = True
         running = isRunning(True)
-        SatusLed.Image = My.Resources.led_vert
+        StatusLed.Image = My.Resources.led_vert
         MaJ_textB()
         ' The timestamp is passed to CumulusDll before Lit_Fichier, then again after MaJ_textB has
         ' refreshed it from the record just read.
@@ -427,7 +427,7 @@ Partial Friend Class Formexe
         Pluie_annuelle = GetPluieAn()
         PluieTot = True
         running = isRunning(True)
-        SatusLed.Image = My.Resources.led_vert
+        StatusLed.Image = My.Resources.led_vert
         Try
             ' Any error while copying the text box into CumulusDll is ignored here; the value is
             ' copied again after Lit_Fichier.
@@ -467,7 +467,7 @@ Partial Friend Class Formexe
 
     Private Sub ArrêterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ArrêterToolStripMenuItem.Click
         GroupVWS.Enabled = True
-        SatusLed.Image = My.Resources.led_orange
+        StatusLed.Image = My.Resources.led_orange
         running = isRunning(False)
         Timer2.Stop()
     End Sub
@@ -589,9 +589,9 @@ Partial Friend Class Formexe
     Public Sub MajLed(ByVal led As String)
         ' Only the exact string "led_rouge" shows red; any other value shows green.
         If led = "led_rouge" Then
-            SatusLed.Image = My.Resources.led_rouge
+            StatusLed.Image = My.Resources.led_rouge
         Else
-            SatusLed.Image = My.Resources.led_vert
+            StatusLed.Image = My.Resources.led_vert
         End If
     End Sub
 
